@@ -1,0 +1,3 @@
+Public Class TEnveloppe
+   Public Parametres As TParametres
+End Class

@@ -1,0 +1,3 @@
+Public Class TPES_BudgetAllerEnTeteBudget
+   Public IdVer As Base_Num2
+End Class

@@ -1,0 +1,6 @@
+Imports System.Xml.Serialization
+
+Public Class TRepCredit
+   <XmlAttribute()> _
+   Public V As TRepCreditV
+End Class

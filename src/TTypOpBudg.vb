@@ -1,0 +1,6 @@
+Imports System.Xml.Serialization
+
+Public Class TTypOpBudg
+   <XmlAttribute()> _
+   Public V As TTypOpBudgV
+End Class
