@@ -4,7 +4,8 @@ Public Class PesBudgetTests
    ''' <summary>
    ''' Starts the program through startBud.main, with M14EXP at a new folder holding Lignes as BUDGETAL
    ''' (none when Nothing) and Courant a new current folder. Each message box is closed as it opens and
-   ''' its text returned. A form that is still open after 30 seconds is closed.
+   ''' its text kept once (a closed box can stay open for one more tick). A form still open after 30
+   ''' seconds is closed.
    ''' </summary>
    Private Shared Function Demarrer(ByVal Lignes() As String, ByRef Courant As String) As List(Of String)
       Dim Export As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/"
@@ -13,13 +14,13 @@ Public Class PesBudgetTests
       Environment.SetEnvironmentVariable("M14EXP", Export)
       Courant = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
       Directory.SetCurrentDirectory(Courant)
-      Dim Messages As New List(Of String)
+      Dim Messages As New Dictionary(Of Form, String)
       Dim Fin As DateTime = DateTime.Now.AddSeconds(30)
       Dim Minuteur As New Timer With {.Interval = 200}
       AddHandler Minuteur.Tick, Sub()
                                    For Each F As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                       If F IsNot startBud.Budgets Then
-                                         Messages.Add(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F))
+                                         Messages(F) = F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
                                          F.Close()
                                       ElseIf DateTime.Now > Fin Then
                                          F.Close()
@@ -30,7 +31,7 @@ Public Class PesBudgetTests
       Minuteur.Start()
       startBud.main(Nothing)
       Minuteur.Dispose()
-      Return Messages
+      Return Messages.Values.ToList()
    End Function
 
    <Fact()> _
