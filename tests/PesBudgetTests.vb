@@ -4,8 +4,8 @@ Public Class PesBudgetTests
    ''' <summary>
    ''' Starts the program through startBud.main, with M14EXP at a new folder holding Lignes as BUDGETAL
    ''' (none when Nothing) and Courant a new current folder. Each message box is closed as it opens and
-   ''' its text kept once (a closed box can stay open for one more tick). A form still open after 30
-   ''' seconds is closed.
+   ''' its text kept once (a closed box can stay open for one more tick); an exception's message is kept
+   ''' too. A form still open after 30 seconds is closed.
    ''' </summary>
    Private Shared Function Demarrer(ByVal Lignes() As String, ByRef Courant As String) As List(Of String)
       Dim Export As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/"
@@ -27,10 +27,13 @@ Public Class PesBudgetTests
                                       End If
                                    Next
                                 End Sub
+      Dim Erreur As New Threading.ThreadExceptionEventHandler(Sub(S, E) Messages(startBud.Budgets) = E.Exception.Message)
+      AddHandler Application.ThreadException, Erreur
       startBud.Budgets = New PesBudget
       Minuteur.Start()
       startBud.main(Nothing)
       Minuteur.Dispose()
+      RemoveHandler Application.ThreadException, Erreur
       Return Messages.Values.ToList()
    End Function
 
