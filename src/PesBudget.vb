@@ -1,13 +1,16 @@
 Public Class PesBudget
 
 ''' <summary>
-''' The conversion runs inside Activated and then closes the form through startBud.Budgets, which is
-''' this same instance. Refresh and DoEvents let the window paint before the blocking work.
+''' The conversion runs inside Activated, once: the handler is removed first, since closing a message
+''' box activates the form again. Then BUDGETAL is closed and the form closes through startBud.Budgets,
+''' which is this same instance. Refresh and DoEvents let the window paint before the blocking work.
 ''' </summary>
 Private Sub PesBudget_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+   RemoveHandler MyBase.Activated, AddressOf PesBudget_Activated
    Refresh()
    Application.DoEvents()
    Trfbudget()
+   FileClose()
    Application.DoEvents()
    startBud.Budgets.Close()
 End Sub

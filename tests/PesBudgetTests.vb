@@ -4,8 +4,8 @@ Public Class PesBudgetTests
    ''' <summary>
    ''' Starts the program through startBud.main, with M14EXP at a new folder holding Lignes as BUDGETAL
    ''' (none when Nothing) and Courant a new current folder. Each message box is closed as it opens and
-   ''' its text kept once (a closed box can stay open for one more tick); an exception's message is kept
-   ''' too. A form still open after 30 seconds is closed.
+   ''' its text kept once (a closed box can stay open for one more tick), and the form is activated again
+   ''' as the first one closes; an exception's message is kept too. A form still open after 30 seconds is closed.
    ''' </summary>
    Private Shared Function Demarrer(ByVal Lignes() As String, ByRef Courant As String) As List(Of String)
       Dim Export As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & "/"
@@ -20,8 +20,11 @@ Public Class PesBudgetTests
       AddHandler Minuteur.Tick, Sub()
                                    For Each F As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                       If F IsNot startBud.Budgets Then
+                                         Dim Premier As Boolean = Messages.Count = 0
                                          Messages(F) = F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
                                          F.Close()
+                                         ' Windows activates the form again as the first box closes.
+                                         If Premier Then startBud.Budgets.BeginInvoke(New MethodInvoker(Sub() GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(startBud.Budgets, {EventArgs.Empty})))
                                       ElseIf DateTime.Now > Fin Then
                                          F.Close()
                                       End If
