@@ -109,35 +109,35 @@ Private Sub Trfbudget()
 
          ' Codes outside 01 to 08 leave the previous label in place.
          If BudAll(1) = "01" Then
-            typtra.Text = "Budget primitif"
+            TypTra.Text = "Budget primitif"
          End If
 
          If BudAll(1) = "02" Then
-            typtra.Text = "Décision modificative"
+            TypTra.Text = "Décision modificative"
          End If
 
          If BudAll(1) = "03" Then
-            typtra.Text = "Budget supplémentaire"
+            TypTra.Text = "Budget supplémentaire"
          End If
          If BudAll(1) = "04" Then
-            typtra.Text = "Virement de crédit"
+            TypTra.Text = "Virement de crédit"
          End If
          If BudAll(1) = "05" Then
-            typtra.Text = "Reste à réaliser"
+            TypTra.Text = "Reste à réaliser"
          End If
          If BudAll(1) = "06" Then
-            typtra.Text = "Délibération spéciale"
+            TypTra.Text = "Délibération spéciale"
          End If
          If BudAll(1) = "07" Then
-            typtra.Text = "Budget de référence"
+            TypTra.Text = "Budget de référence"
          End If
          If BudAll(1) = "08" Then
-            typtra.Text = "Budget de saisine"
+            TypTra.Text = "Budget de saisine"
          End If
          Refresh()
          pes.PES_BudgetAller.DocumentBudgetaire = New TDocumentBudgetaire() {New TDocumentBudgetaire}
          ' ==> DocumentBudgetaire Bloc 
-         pes.PES_BudgetAller.DocumentBudgetaire(0).BlocDocBudget = ToBlocDocBudget(System.Enum.Parse(GetType(TNatDecV), Str(CInt(BudAll(1)) - 1)), System.Enum.Parse(GetType(TRepCreditV), Str(CInt(budall(2)) - 1)), BudAll(3), System.Enum.Parse(GetType(TCodMvtV), Str(CInt(budall(4)) - 1)), BudAll(5))
+         pes.PES_BudgetAller.DocumentBudgetaire(0).BlocDocBudget = ToBlocDocBudget(System.Enum.Parse(GetType(TNatDecV), Str(CInt(BudAll(1)) - 1)), System.Enum.Parse(GetType(TRepCreditV), Str(CInt(BudAll(2)) - 1)), BudAll(3), System.Enum.Parse(GetType(TCodMvtV), Str(CInt(BudAll(4)) - 1)), BudAll(5))
          Dim I As Integer = 0
          [Ctype] = LectBudget("0005", Nofich)
          ' Lines are read until one does not start with 0005. An empty string at end of file also
