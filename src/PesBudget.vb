@@ -17,7 +17,7 @@ End Sub
 Private Sub Trfbudget()
 
    Dim PrBalance As Boolean : PrBalance = True
-   Dim [Ctype] As String
+   Dim Ligne As String
    Dim pes As New PES_Aller
    Dim Chemin As String
    ' The folder is joined directly to "BUDGETAL", so M14EXP must end with a path separator. If it
@@ -34,17 +34,17 @@ Private Sub Trfbudget()
    End Try
 
    ' ==> Lecture Contenu Budget en Fin de page
-   [Ctype] = LectBudget("0001", Nofich)
+   Ligne = LectBudget("0001", Nofich)
    ' An empty line, or a failed read at end of file, stops the whole run without writing any XML.
-   If Trim([Ctype]) = "" Then
+   If Trim(Ligne) = "" Then
       Exit Sub
    End If
 
-   Dim BudAll() As String = Split([Ctype], "|")
-   Dim dtemmour As DateTime = DateTime.Now
+   Dim BudAll() As String = Split(Ligne, "|")
+   Dim DteJour As DateTime = DateTime.Now
    ' This slices the current-culture string of Now. A "dd/MM/yyyy HH:mm:ss" layout gives
    ' "yyyyMMddHHmmss"; any other layout gives a garbled stamp.
-   Dim crdate As String = Mid(dtemmour, 7, 4) & Mid(dtemmour, 4, 2) & Strings.Left(dtemmour, 2) & Replace(Mid(dtemmour, 12, 8), ":", "")
+   Dim crdate As String = Mid(DteJour, 7, 4) & Mid(DteJour, 4, 2) & Strings.Left(DteJour, 2) & Replace(Mid(DteJour, 12, 8), ":", "")
 
    ' ==> Enveloppe
    pes.Enveloppe = New TEnveloppe
@@ -60,12 +60,12 @@ Private Sub Trfbudget()
    Dim Nomfich As String = "BUDGET" & Trim(BudAll(2)) & Trim(BudAll(3)) & crdate
 
    ' ==> Lecture Contenu Budget
-   [Ctype] = LectBudget("0002", Nofich)
-   If Trim([Ctype]) = "" Then
+   Ligne = LectBudget("0002", Nofich)
+   If Trim(Ligne) = "" Then
       Exit Sub
    End If
 
-   BudAll = Split([Ctype], "|")
+   BudAll = Split(Ligne, "|")
    Budget.Text = BudAll(4)
    Refresh()
    ' ==> en Tête PES
@@ -84,26 +84,26 @@ Private Sub Trfbudget()
    pes.EnTetePES.LibelleColBud.V = BudAll(5)
 
    ' ==> Lecture Contenu Budget
-   [Ctype] = LectBudget("0003", Nofich)
-   If Trim([Ctype]) = "" Then
+   Ligne = LectBudget("0003", Nofich)
+   If Trim(Ligne) = "" Then
       Exit Sub
    End If
 
    'Entete Document Budgetaire
-   BudAll = Split([Ctype], "|")
+   BudAll = Split(Ligne, "|")
    pes.PES_BudgetAller = New TPES_BudgetAller
    pes.PES_BudgetAller.EnTeteBudget = New TPES_BudgetAllerEnTeteBudget
    pes.PES_BudgetAller.EnTeteBudget.IdVer = New Base_Num2
    pes.PES_BudgetAller.EnTeteBudget.IdVer.V = BudAll(1)
 
-   [Ctype] = LectBudget("0004", Nofich)
-   If Trim([Ctype]) = "" Then
+   Ligne = LectBudget("0004", Nofich)
+   If Trim(Ligne) = "" Then
       Exit Sub
    End If
    ' This loop runs at most once, so only one 0004 record and one DocumentBudgetaire are produced.
    While PrBalance
-      If Strings.Left([Ctype], 4) = "0004" Then     'Lecture infos budgetaires
-         BudAll = Split([Ctype], "|")
+      If Strings.Left(Ligne, 4) = "0004" Then     'Lecture infos budgetaires
+         BudAll = Split(Ligne, "|")
          Exercice.Text = BudAll(3)
 
 
@@ -139,13 +139,13 @@ Private Sub Trfbudget()
          ' ==> DocumentBudgetaire Bloc 
          pes.PES_BudgetAller.DocumentBudgetaire(0).BlocDocBudget = ToBlocDocBudget(System.Enum.Parse(GetType(TNatDecV), Str(CInt(BudAll(1)) - 1)), System.Enum.Parse(GetType(TRepCreditV), Str(CInt(BudAll(2)) - 1)), BudAll(3), System.Enum.Parse(GetType(TCodMvtV), Str(CInt(BudAll(4)) - 1)), BudAll(5))
          Dim I As Integer = 0
-         [Ctype] = LectBudget("0005", Nofich)
+         Ligne = LectBudget("0005", Nofich)
          ' Lines are read until one does not start with 0005. An empty string at end of file also
          ' ends the loop.
          While PrBalance
-            If Strings.Left([Ctype], 4) = "0005" Then     'Lecture Ligne Budget
+            If Strings.Left(Ligne, 4) = "0005" Then     'Lecture Ligne Budget
 
-               BudAll = Split([Ctype], "|")
+               BudAll = Split(Ligne, "|")
                If I = 0 Then
                   ReDim pes.PES_BudgetAller.DocumentBudgetaire(0).LigneBudget(0)
                Else
@@ -156,7 +156,7 @@ Private Sub Trfbudget()
                Exit While
             End If
             I = I + 1
-            [Ctype] = LectBudget("0005", Nofich)
+            Ligne = LectBudget("0005", Nofich)
          End While
       Else
          Exit While
