@@ -182,7 +182,6 @@ Public Function ToBlocDocBudget(ByVal BNatDec As TNatDecV, ByVal BRepcredit As T
    pes.RepCredit = New TRepCredit
    pes.Exer = New Base_Annee
    pes.CodMvt = New TCodMvt
-   pes.DteDec = New Base_Date
    pes.NatDec.V = BNatDec
    pes.RepCredit.V = BRepcredit
    pes.Exer.V = BExer
